@@ -1,6 +1,11 @@
 Public Class SiteTests
     Private Const Site = "http://127.0.0.1:8085/"
+    Private Const MailFolder = "/tmp/polst-mail"
     Private ReadOnly client As New HttpClient(New HttpClientHandler With {.CookieContainer = New CookieContainer})
+
+    Public Sub New()
+        Array.ForEach(Directory.GetFiles(MailFolder), AddressOf File.Delete)
+    End Sub
 
     Private Function Post(page As String, ParamArray fields() As String) As String
         Dim form = Regex.Matches(client.GetStringAsync(Site & page).Result, "type=""hidden"" name=""(\w+)"" id=""\w+"" value=""([^""]*)""").Cast(Of Match).ToDictionary(Function(m) m.Groups(1).Value, Function(m) WebUtility.HtmlDecode(m.Groups(2).Value))
@@ -18,14 +23,14 @@ Public Class SiteTests
         Return Post("ResetPassword.aspx", "txtUsername", user, "txtEmail", email, "btnSubmit", "Submit")
     End Function
 
-    Private Function Mails(address As String) As String()
-        Return Directory.GetFiles("/tmp/polst-mail").OrderBy(Function(f) File.GetLastWriteTime(f)).Select(Function(f) File.ReadAllText(f)).Where(Function(m) m.Contains("To: " & address)).ToArray()
+    Private Function Mail() As String
+        Return File.ReadAllText(Directory.GetFiles(MailFolder).Single())
     End Function
 
     Private Function ResetAndSignIn(user As String) As String
-        Dim address = user.ToUpper() & "@example.com"
-        Assert.Contains("has been mailed", Reset(user, address))
-        Return SignIn(user, Regex.Match(Mails(address).Last(), "password is: (\S+)").Groups(1).Value)
+        Assert.Contains("has been mailed", Reset(user, user.ToUpper() & "@example.com"))
+        Assert.Contains("To: " & user.ToUpper(), Mail())
+        Return SignIn(user, Regex.Match(Mail(), "password is: (\S+)").Groups(1).Value)
     End Function
 
     <Fact>
@@ -61,21 +66,20 @@ Public Class SiteTests
 
     <Fact>
     Public Sub WrongAddressIsNotFound()
-        Dim count = Mails("x@example.com").Length
-        Assert.Contains("was not found", Reset("ann", "x@example.com"))
-        Assert.Equal(count, Mails("x@example.com").Length)
+        Assert.Contains("was not found", Reset("ann", "bob@example.com"))
+        Assert.Empty(Directory.GetFiles(MailFolder))
     End Sub
 
     <Fact>
     Public Sub EmptyOrMalformedFieldSendsNothing()
         Assert.DoesNotContain("has been mailed", Reset("", "ann@example.com"))
         Assert.DoesNotContain("has been mailed", Reset("ann", "ann.example.com"))
+        Assert.Empty(Directory.GetFiles(MailFolder))
     End Sub
 
     <Fact>
     Public Sub ErrorIsMailedToAdministrator()
-        Dim count = Mails("admin@localhost").Length
         Assert.Contains("ERROR: ", Reset("eve", "eve@example.com"))
-        Assert.Equal(count + 1, Mails("admin@localhost").Length)
+        Assert.Contains("To: admin@localhost", Mail())
     End Sub
 End Class
