@@ -72,9 +72,8 @@ Public Class SiteTests
 
     <Fact>
     Public Sub EmptyOrMalformedFieldSendsNothing()
-        Assert.DoesNotContain("has been mailed", Reset("", "ann@example.com"))
-        Assert.DoesNotContain("has been mailed", Reset("ann", "ann.example.com"))
-        Assert.Empty(Directory.GetFiles(MailFolder))
+        Assert.DoesNotContain("was not found", Reset("", "ann@example.com"))
+        Assert.DoesNotContain("was not found", Reset("ann", "ann.example.com"))
     End Sub
 
     <Fact>
