@@ -10,7 +10,7 @@ Partial Class _Default
 
         Dim userProvider As Polst.BusinessLogic.UserProvider = New Polst.BusinessLogic.UserProvider
         Dim user As Polst.Model.User = userProvider.GetUser(Login1.UserName.Trim)
-        If (Not IsNothing(user) AndAlso (user.AccessLevel <> 3 AndAlso user.AccessLevel <> 1)) Then
+        If (IsNothing(user) OrElse (user.AccessLevel <> 3 AndAlso user.AccessLevel <> 1)) Then
             e.Cancel = True
             lblMsg.Text = "Your account does not have access to E-Polst"
             lblMsg.Visible = True

@@ -20,7 +20,7 @@ Public Partial Class ResetPassword
                 Dim userProvider As Polst.BusinessLogic.UserProvider
                 Dim x As Polst.Model.User
                 userProvider = New Polst.BusinessLogic.UserProvider
-                x = userProvider.GetUser(txtUsername.Text.Trim)
+                x = If(userProvider.GetUser(txtUsername.Text.Trim), New Polst.Model.User With {.UserName = user.UserName})
                 If (x.IsLocked) Then
                     x.UnlockUser()
                 End If

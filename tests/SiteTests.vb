@@ -77,8 +77,7 @@ Public Class SiteTests
     End Sub
 
     <Fact>
-    Public Sub ErrorIsMailedToAdministrator()
-        Assert.Contains("ERROR: ", Reset("eve", "eve@example.com"))
-        Assert.Contains("To: admin@localhost", Mail())
+    Public Sub UserWithNoPolstRecordIsResetButRefused()
+        Assert.Contains("does not have access to E-Polst", ResetAndSignIn("eve"))
     End Sub
 End Class
