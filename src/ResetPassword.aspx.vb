@@ -18,11 +18,11 @@ Public Partial Class ResetPassword
                     Exit Sub
                 End If
                 Dim userProvider As Polst.BusinessLogic.UserProvider
-                Dim x As Polst.Model.User
+                Dim polstUser As Polst.Model.User
                 userProvider = New Polst.BusinessLogic.UserProvider
-                x = If(userProvider.GetUser(txtUsername.Text.Trim), New Polst.Model.User With {.UserName = user.UserName})
-                If (x.IsLocked) Then
-                    x.UnlockUser()
+                polstUser = If(userProvider.GetUser(txtUsername.Text.Trim), New Polst.Model.User With {.UserName = user.UserName})
+                If (polstUser.IsLocked) Then
+                    polstUser.UnlockUser()
                 End If
                 Dim password As String = user.ResetPassword()
                 Polst.Model.User.SendUserResetPassword(txtEmail.Text.Trim, password)
